@@ -1,0 +1,92 @@
+using System.ComponentModel;
+using System.Drawing;
+using System.Windows.Forms;
+
+namespace DemoDDB_Csharp
+{
+	/// <summary>
+	/// Summary description for DataGridWithKeyDownEvents.
+	/// 
+	/// Noter les KeyDown Events de la DataGrid
+	/// </summary>
+	public class DataGridWithKeyDownEvents : System.Windows.Forms.DataGrid
+	{
+		/// <summary>
+		/// Win32 WM_KEYDOWN and WM_SYSKEYDOWN.
+		/// </summary>
+		private const int WM_KEYDOWN = 0x100;
+		private const int WM_SYSKEYDOWN = 0x0104;
+
+		private System.ComponentModel.Container components = null;
+
+		#region InitializeComponent
+
+		public DataGridWithKeyDownEvents()
+		{
+			// This call is required by the Windows.Forms Designer.
+			InitializeComponent();
+		}
+
+		#endregion
+
+		//==============
+		// Form Dispose
+		//==============		
+		protected override void Dispose(bool disposing)
+		{
+			if (disposing)
+			{
+				if (components != null)
+				{
+					components.Dispose();
+				}
+			}
+			base.Dispose(disposing);
+		}
+
+		
+		//==============
+		//
+		//==============		
+		private void InitializeComponent()
+		{
+			// 
+			// DataGridWithKeyDownEvents
+			// 
+			this.Name = "DataGridWithKeyDownEvents";
+			this.Size = new System.Drawing.Size(298, 148);
+
+		}
+
+
+		//==============
+		//
+		//==============		
+		protected override void OnKeyDown(KeyEventArgs e)
+		{
+			base.OnKeyDown(e);
+		}
+
+
+		//==============
+		//
+		//==============	
+		protected override bool ProcessCmdKey(ref Message msg, Keys keyData) 
+		{            
+			// Every key down, including Alt combinations, is raised as KeyDown with modifier flags
+			// in keyData. Returning true ends processing of the message, so the grid's own
+			// handling of the key does not run.
+			if (msg.Msg == WM_KEYDOWN || msg.Msg == WM_SYSKEYDOWN) 
+			{     
+				KeyEventArgs e = new KeyEventArgs(keyData);
+			
+				this.OnKeyDown(e);
+				return(true);
+			}
+      
+			return base.ProcessCmdKey(ref msg, keyData);  
+		}
+
+
+	}
+}
