@@ -18,6 +18,8 @@ Public Class AutoComplete
         ddbAutoComplete.IsContainer = False
         ' and add it to the control
         ddbAutoComplete.SetFormToDrop(frm)
+        ' fill the list of members
+        CType(frm, frmTemplateAutoComplete).FillListBox()
     End Sub
 
     ' sets the text box

@@ -18,10 +18,10 @@ Partial Class DropDownTreeView_Editable
     'It can be modified using the Windows Form Designer.
     'Do not modify it using the code editor.
     Friend WithEvents ddbTVW As AlterS.DDButton
-    Friend WithEvents txtTVW As DemoDDButtonVB.TextBoxWithNoBeepOnEnter
+    Friend WithEvents txtTVW As DemoDDB_Csharp.TextBoxWithNoBeepOnEnter
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.ddbTVW = New AlterS.DDButton()
-        Me.txtTVW = New DemoDDButtonVB.TextBoxWithNoBeepOnEnter()
+        Me.txtTVW = New DemoDDB_Csharp.TextBoxWithNoBeepOnEnter()
         Me.ddbTVW.SuspendLayout()
         Me.SuspendLayout()
         '

@@ -54,7 +54,7 @@ Partial Class frmMain
     Friend WithEvents Label10 As System.Windows.Forms.Label
     Friend WithEvents DropDownListWithToolbar1 As DemoDDButtonVB.DropDownListWithToolbar
     Friend WithEvents DropDownOptionButtons1 As DemoDDButtonVB.DropDownOptionButtons
-    Friend WithEvents DropDownAdvert1 As DemoDDButtonVB.DropDownAdvert
+    Friend WithEvents DropDownAdvert1 As DemoDDB_Csharp.DropDown_Advert.DropDownAdvert
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(frmMain))
         Me.TabControl1 = New System.Windows.Forms.TabControl
@@ -62,7 +62,7 @@ Partial Class frmMain
         Me.ComboBox1 = New System.Windows.Forms.ComboBox
         Me.Label1 = New System.Windows.Forms.Label
         Me.TabPage2 = New System.Windows.Forms.TabPage
-        Me.DropDownAdvert1 = New DemoDDButtonVB.DropDownAdvert
+        Me.DropDownAdvert1 = New DemoDDB_Csharp.DropDown_Advert.DropDownAdvert
         Me.GroupBox5 = New System.Windows.Forms.GroupBox
         Me.DropDownListWithToolbar1 = New DemoDDButtonVB.DropDownListWithToolbar
         Me.Label4 = New System.Windows.Forms.Label

@@ -121,9 +121,9 @@ Public Class frmTemplateDataGrid
     End Sub
 
     Private Sub DataGrid1_KeyDown(ByVal sender As Object, _
-                                  ByVal Key As Windows.Forms.Keys) _
+                                  ByVal e As System.Windows.Forms.KeyEventArgs) _
                                   Handles DataGrid1.KeyDown
-        Select Case Key
+        Select Case e.KeyCode
             Case Windows.Forms.Keys.Enter
                 If Not Me.ParentDDButton Is Nothing Then
                     ' The Enter path quotes the title. Row 0 gives "Book title 99", Author

@@ -13,7 +13,7 @@ Partial Class frmTemplateTreeView
 
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
-    Friend WithEvents tvw As DemoDDButtonVB.TreeViewWithNoBeepOnEnter
+    Friend WithEvents tvw As DemoDDB_Csharp.TreeViewWithNoBeepOnEnter
     Friend WithEvents Grip1 As AlterS.Grip
 
     'NOTE: The following procedure is required by the Windows Form Designer
@@ -21,7 +21,7 @@ Partial Class frmTemplateTreeView
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.Grip1 = New AlterS.Grip()
-        Me.tvw = New DemoDDButtonVB.TreeViewWithNoBeepOnEnter()
+        Me.tvw = New DemoDDB_Csharp.TreeViewWithNoBeepOnEnter()
         Me.SuspendLayout()
         '
         'Grip1

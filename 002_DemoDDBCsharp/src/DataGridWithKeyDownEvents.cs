@@ -88,5 +88,23 @@ namespace DemoDDB_Csharp
 		}
 
 
+		//==============
+		// The edit box the grid lays over its current cell takes the clicks on that cell: they are
+		// raised as the grid's own MouseDown.
+		//==============
+		protected override void OnControlAdded(ControlEventArgs e)
+		{
+			base.OnControlAdded(e);
+			if (e.Control is TextBox)
+				e.Control.MouseDown += new MouseEventHandler(EditBox_MouseDown);
+		}
+
+		private void EditBox_MouseDown(object sender, MouseEventArgs e)
+		{
+			Control box = (Control)sender;
+			this.OnMouseDown(new MouseEventArgs(e.Button, e.Clicks, e.X + box.Left, e.Y + box.Top, e.Delta));
+		}
+
+
 	}
 }

@@ -30,6 +30,10 @@ namespace DemoDDB_Csharp
 		/// so the handler can read it.
 		/// </summary>
 		public int DataExchMode = 0;
+		/// <summary>
+		/// The values of DataExchMode that a host reads.
+		/// </summary>
+		public enum ExchangeMode { HostReplacesString = 1, HostReadsData = 2 }
 
 		/// <summary>
 		/// Guards frmTemplateAutoComplete_Resize against re-entry, since it changes Width and
@@ -96,7 +100,6 @@ namespace DemoDDB_Csharp
 			//---------------------------
 			this.Activated +=new EventHandler(frmTemplateAutoComplete_Activated);
 			this.Resize +=new EventHandler(frmTemplateAutoComplete_Resize);
-			ListBox1.SelectedIndexChanged +=new EventHandler(ListBox1_SelectedIndexChanged);
 			ListBox1.KeyDown +=new KeyEventHandler(ListBox1_KeyDown);
 			ListBox1.MouseDown +=new MouseEventHandler(ListBox1_MouseDown);
 			ListBox1.KeyPress +=new KeyPressEventHandler(ListBox1_KeyPress);

@@ -7,7 +7,7 @@ namespace DemoDDB_Csharp
 {
 	public class frmTemplateCheckBoxes : Form
 	{
-		public EldaLio.DDButton ParentDDButton;
+		public AlterS.DDButton ParentDDButton;
 
 		internal Label Label4;
 
