@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' Drives the program's controls as the mouse and the keyboard would, through their protected On* methods,
 ''' and opens frmMain on its second tab for each test.
