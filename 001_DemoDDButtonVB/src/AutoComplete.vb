@@ -92,10 +92,10 @@ Public Class AutoComplete
             ' it. For example, with the caret at 4 in "obj1", the period lands at index 4 and the
             ' entry goes in at 5.
             PositionToInsert = txtAutoComplete.SelectionStart + 1
-            ' always preselect the first item
-            frm.ListBox1.SelectedIndex = 0
             ' the selection is not made by a mouse click
             frm.IsMouseClick = False
+            ' always preselect the first item
+            frm.ListBox1.SelectedIndex = 0
             GetCaretPos(PosAux)
             Hwnd = txtAutoComplete.Handle
             ' GetCaretPos gives client coordinates, and DropDown expects screen ones.

@@ -47,7 +47,7 @@ Public Class RuleTests
     End Sub
 
     <Test>
-    Public Sub AutoComplete_AClickInsertsTheItemOnce()
+    Public Sub AutoComplete_AClickInsertsTheItemOnceAndTheNextDotDropsTheListAgain()
         Dim list As DemoDDB_Csharp.frmTemplateAutoComplete = DropMembers(".")
         Dim item As Point = Center(list.ListBox1.GetItemRectangle(5))
         Mouse(list.ListBox1, "OnMouseDown", item)
@@ -55,6 +55,11 @@ Public Class RuleTests
         Mouse(list.ListBox1, "OnMouseUp", item)
         Assert.AreEqual("obj.DataField", Main.txtAutoComplete.Text)
         Assert.IsFalse(list.Visible)
+        TypeText(Main.txtAutoComplete, " b.")
+        Assert.IsTrue(list.Visible)
+        Assert.AreEqual("Alignement", list.ListBox1.SelectedItem)
+        TypeText(Main.txtAutoComplete, vbCr)
+        Assert.AreEqual("obj.DataField b.Alignement", Main.txtAutoComplete.Text)
     End Sub
 
     <Test>
@@ -101,6 +106,28 @@ Public Class RuleTests
         Mouse(tree.tvw, "OnMouseMove", Center(germany.Bounds), MouseButtons.None)
         Mouse(tree.tvw, "OnMouseUp", Center(germany.Bounds))
         Assert.AreEqual("Germany", dd.txtTVW.Text)
+    End Sub
+
+    <Test>
+    Public Sub TreeEnterOnANodePaintsThePathInTheTextBox()
+        Dim dd As DropDownTreeView_Editable = Main.DropDownTreeView_Editable2
+        Dim tree As frmTemplateTreeView = dd.ddbTVW.RefToFrmToDrop
+        Dim wndProc As MethodInfo = GetType(Control).GetMethod("WndProc", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Press(dd.txtTVW, Keys.Down)
+        tree.tvw.SelectedNode = tree.tvw.Nodes(2)
+        wndProc.Invoke(tree.tvw, New Object() {Message.Create(tree.tvw.Handle, &H100, New IntPtr(13), IntPtr.Zero)})
+        Assert.AreEqual("Germany", dd.txtTVW.Text)
+        ' Under Mono the paint message that follows the Enter key still carries its 13.
+        wndProc.Invoke(dd.txtTVW, New Object() {Message.Create(dd.txtTVW.Handle, &HF, New IntPtr(13), IntPtr.Zero)})
+        Dim box As Rectangle = dd.txtTVW.RectangleToScreen(dd.txtTVW.ClientRectangle)
+        Dim painted As Integer = 0
+        Using shot As New Bitmap(box.Width, box.Height), g As Graphics = Graphics.FromImage(shot)
+            g.CopyFromScreen(box.Location, Point.Empty, box.Size)
+            For x As Integer = 0 To box.Width - 1
+                If Enumerable.Range(0, box.Height).Any(Function(y) shot.GetPixel(x, y).ToArgb() <> dd.txtTVW.BackColor.ToArgb()) Then painted += 1
+            Next
+        End Using
+        Assert.That(painted, Iz.GreaterThan(10), "columns painted besides the caret")
     End Sub
 
     <Test>

@@ -93,7 +93,7 @@ namespace DemoDDB_Csharp
 
 			// Intercepter les touches
 			// Sinon, retourner le message
-			if ((int)m.WParam == 13) // Enter key
+			if ((int)m.WParam == 13 && (m.Msg == 0x0100 || m.Msg == 0x0101 || m.Msg == 0x0102)) // Enter key
 			{	
 				if (m.Msg == 0x0101) // WM_KEYUP
 					base.OnKeyDown(this.argKeyEnter);
