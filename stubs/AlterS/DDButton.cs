@@ -248,9 +248,17 @@ namespace AlterS
 			if (allowFocus && e.KeyCode == KeyHide && Dropped) { HideDroppedForm(); e.Handled = true; }
 		}
 
-		/// <summary>With AutoHideOnLastTab, Tab on the dropped form's last control hides it.</summary>
+		/// <summary>A mouse button press outside the dropped form and this button hides the form; with
+		/// AutoHideOnLastTab, Tab on the dropped form's last control hides it.</summary>
 		public bool PreFilterMessage(ref Message m)
 		{
+			const int WM_LBUTTONDOWN = 0x201, WM_RBUTTONDOWN = 0x204, WM_MBUTTONDOWN = 0x207;
+			if ((m.Msg == WM_LBUTTONDOWN || m.Msg == WM_RBUTTONDOWN || m.Msg == WM_MBUTTONDOWN) && Dropped)
+			{
+				Control at = Control.FromChildHandle(m.HWnd);
+				if (at != null && at.FindForm() != form && at != this && !Contains(at)) HideDroppedForm();
+				return false;
+			}
 			if (m.Msg != 0x100 || (Keys)(int)(long)m.WParam != Keys.Tab || !AutoHideOnLastTab || !Dropped) return false;
 			Control c = Control.FromHandle(m.HWnd);
 			if (c == null || c.FindForm() != form || Control.ModifierKeys == Keys.Shift) return false;
