@@ -27,7 +27,7 @@ Public Class DropDownSmartList
         ddbSmartList.Left = 0
         picSmartList.Height = 16
         picSmartList.Width = 16
-        picSmartList.Top = ddbSmartList.Height - 8
+        picSmartList.Top = ddbSmartList.Height \ 2 - 8
         ' With the icon at Left 2 and 16 wide, this gives 20, so the drawn text starts two pixels
         ' right of the icon.
         ddbSmartList.DockPadding.Left = picSmartList.Left + picSmartList.Width + 2

@@ -30,6 +30,7 @@ Public Class frmAdvert
         Dim br As SolidBrush
         br = New SolidBrush(clr)
         g.DrawString(str, f, br, X, Y)
+        br.Dispose()
     End Sub
 
     Private Sub DrawTxt(ByRef g As Graphics)
@@ -103,6 +104,7 @@ Public Class frmAdvert
         sz = g.MeasureString(conCompName, fntR)
         LW = CInt(sz.Width)
         LH = CInt(sz.Height)
+        g.Dispose()
 
     End Sub
 

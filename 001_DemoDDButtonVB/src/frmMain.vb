@@ -22,6 +22,7 @@ Public Class frmMain
     Private Sub cmdDialog_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDialog.Click
         Dim dlg As New frmDialog()
         dlg.ShowDialog(Me)
+        dlg.Dispose()
     End Sub
 
     Private Sub cmdShowModeless_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdShowModeless.Click

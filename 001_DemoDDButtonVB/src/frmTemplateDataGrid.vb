@@ -133,10 +133,12 @@ Public Class frmTemplateDataGrid
                     ParentDDButton.RaiseEventNotify()
                     ParentDDButton.HideDroppedForm()
                 End If
+                e.Handled = True
             Case Windows.Forms.Keys.Escape
                 If Not Me.ParentDDButton Is Nothing Then
                     ParentDDButton.HideDroppedForm()
                 End If
+                e.Handled = True
         End Select
 
     End Sub
@@ -206,8 +208,9 @@ Public Class frmTemplateDataGrid
     Private Sub DataGrid1_CurrentCellChanged(ByVal sender As Object, _
                                              ByVal e As System.EventArgs) _
                                              Handles DataGrid1.CurrentCellChanged
-        ' Keeps the highlight on the current row when it moves by keyboard.
-        If PrevRowSel <> InitRowSel Then Me.DataGrid1.UnSelect(PrevRowSel)
+        ' Keeps the highlight on the current row when it moves by keyboard. Before any row is
+        ' tracked, row 0, selected by AfterDropDown, is the one to clear.
+        If PrevRowSel <> InitRowSel Then Me.DataGrid1.UnSelect(PrevRowSel) Else Me.DataGrid1.UnSelect(0)
         Me.DataGrid1.Select(Me.DataGrid1.CurrentRowIndex)
         PrevRowSel = Me.DataGrid1.CurrentRowIndex
     End Sub

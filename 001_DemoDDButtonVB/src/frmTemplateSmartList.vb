@@ -121,7 +121,7 @@ Public Class frmTemplateSmartList
 	
 	Private Sub ListView1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListView1.MouseDown
 		On Error Resume Next
-		If ListView1.Items.Count = 0 Then Exit Sub
+		If ListView1.SelectedItems.Count = 0 Then Exit Sub
 		If e.Button = MouseButtons.Right Then
 			If Not ParentDDButton Is Nothing Then
 				ValueToSet = ListView1.SelectedItems(0).Text

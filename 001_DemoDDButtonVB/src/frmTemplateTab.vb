@@ -48,7 +48,8 @@ Public Class frmTemplateTab
     End Sub
 
     Private Sub SetValue(ByRef sender As Object)
-        If Not ParentDDButton Is Nothing Then
+        ' With no item selected yet (Enter, or a click on blank space) there is nothing to set.
+        If Not ParentDDButton Is Nothing AndAlso Not sender.SelectedItem Is Nothing Then
             TextToSet = sender.SelectedItem.ToString
             ' Tags "0", "1", "2" match each tab's ImageIndex, so ObjType doubles as the icon index
             ' into ImageList1.

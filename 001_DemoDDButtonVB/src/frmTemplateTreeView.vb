@@ -49,7 +49,7 @@ Public Class frmTemplateTreeView
         Pnt.X = e.X : Pnt.Y = e.Y
         If tvw.GetNodeAt(Pnt) Is Nothing = True Then Exit Sub 'outside of nodes...
         ' Any expand or collapse sets the flag, so the mouse-up from a plus or minus click is
-        ' swallowed instead of picking a value. It is cleared only here.
+        ' swallowed instead of picking a value. It is cleared here, or by a key-up.
         If SupressDataExch = True Then : SupressDataExch = False : Exit Sub : End If
         If e.Button = System.Windows.Forms.MouseButtons.Left Then
             If Me.ParentDDButton Is Nothing = False Then
@@ -70,6 +70,11 @@ Public Class frmTemplateTreeView
 
     Private Sub tvw_BeforeExpand(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewCancelEventArgs) Handles tvw.BeforeExpand
         SupressDataExch = True
+    End Sub
+
+    Private Sub tvw_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tvw.KeyUp
+        ' An expand or collapse by the keyboard has no mouse-up to swallow.
+        SupressDataExch = False
     End Sub
     Private Sub tvw_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tvw.KeyDown
         Select Case e.KeyCode

@@ -149,6 +149,8 @@ Public Class JobTests
         Dim frm As frmTemplateTab = tab.ddbTab.RefToFrmToDrop
         Dim before As Image = tab.picTab.Image
         frm.TabControl1.SelectedTab = frm.TabPage2
+        Press(frm.ListBox2, Keys.Enter)
+        Assert.IsTrue(frm.Visible, "Enter with no item selected")
         frm.ListBox2.SelectedIndex = 0
         Invoke(frm.ListBox2, "OnClick", EventArgs.Empty)
         Assert.AreEqual("Admins", tab.txtTab.Text)
@@ -175,6 +177,8 @@ Public Class JobTests
         GridKey(grid, Keys.Enter)
         Assert.AreEqual("""Book title 99"", Author name 1", ddb.Text)
         ClickArrow(ddb)
+        GridKey(grid, Keys.Down)
+        Assert.AreEqual(1, grid.CurrentRowIndex, "Down moves to the next row")
         GridKey(grid, Keys.Escape)
         Assert.IsFalse(frm.Visible)
     End Sub

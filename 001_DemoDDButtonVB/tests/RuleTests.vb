@@ -144,6 +144,19 @@ Public Class RuleTests
     End Sub
 
     <Test>
+    Public Sub CsharpSmartListClickWithNothingSelectedAfterARefillPicksNothing()
+        Dim sl As New DemoDDB_Csharp.DropDown_Smart_List.DropDownSmartList()
+        Main.TabPage2.Controls.Add(sl)
+        ClickArrow(sl.ddbSmartList)
+        Dim frm As DemoDDB_Csharp.frmTemplateSmartList = sl.ddbSmartList.RefToFrmToDrop
+        frm.chkEvents.Checked = False
+        Assert.AreEqual(0, frm.ListView1.SelectedItems.Count)
+        Mouse(frm.ListView1, "OnMouseDown", New Point(15, frm.ListView1.ClientSize.Height - 2))
+        Assert.AreEqual("Click here...", sl.ddbSmartList.Text)
+        Assert.IsTrue(frm.Visible)
+    End Sub
+
+    <Test>
     Public Sub ToolbarButtonsSwitchTheCountry()
         Dim tl As DropDownListWithToolbar = Main.DropDownListWithToolbar1
         ClickArrow(tl.ddbListTB)

@@ -75,10 +75,10 @@ Public MustInherit Class MainFormFixture
         Return New Point(r.Left + r.Width \ 2, r.Top + r.Height \ 2)
     End Function
 
-    ''' <summary>A key as a grid that hands every key to its KeyDown receives it.</summary>
+    ''' <summary>A key down as the message loop hands it to a grid: pre-processing first, then the window.</summary>
     Protected Shared Sub GridKey(ByVal grid As DataGrid, ByVal key As Keys)
         Dim m As Message = Message.Create(grid.Handle, &H100, New IntPtr(key), IntPtr.Zero)
-        grid.GetType().GetMethod("ProcessCmdKey", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, New Object() {m, key})
+        If Not grid.PreProcessMessage(m) Then GetType(Control).GetMethod("WndProc", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, New Object() {m})
         Pump()
     End Sub
 

@@ -74,14 +74,14 @@ namespace DemoDDB_Csharp
 		protected override bool ProcessCmdKey(ref Message msg, Keys keyData) 
 		{            
 			// Every key down, including Alt combinations, is raised as KeyDown with modifier flags
-			// in keyData. Returning true ends processing of the message, so the grid's own
-			// handling of the key does not run.
+			// in keyData. A key that a handler marks Handled ends there; the others go on to the
+			// grid's own handling (moving between rows and cells, editing).
 			if (msg.Msg == WM_KEYDOWN || msg.Msg == WM_SYSKEYDOWN) 
 			{     
 				KeyEventArgs e = new KeyEventArgs(keyData);
 			
 				this.OnKeyDown(e);
-				return(true);
+				if (e.Handled) return(true);
 			}
       
 			return base.ProcessCmdKey(ref msg, keyData);  

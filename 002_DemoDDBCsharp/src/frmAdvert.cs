@@ -107,6 +107,7 @@ namespace DemoDDB_Csharp
 
 			//Drawing the string in specified location with the given font
 			g.DrawString(str, f, sb1, X, Y);
+			sb1.Dispose();
 		}
 	
 		/// <summary>
@@ -207,6 +208,7 @@ namespace DemoDDB_Csharp
 			SF = g.MeasureString(Url, fntR);
 			LW = (int)SF.Width;
 			LH = (int)SF.Height;
+			g.Dispose();
 		}
 		//=============================================================================
 	}

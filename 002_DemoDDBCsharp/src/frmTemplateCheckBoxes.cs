@@ -189,8 +189,9 @@ namespace DemoDDB_Csharp
 			// DrawRectangle covers width+1 by height+1 pixels, so the 148x199 borderless form gets
 			// a 147x198 rectangle that ends on its last pixel column and row.
 			Rectangle r = new Rectangle(0, 0, Width - 1, Height - 1);
-			g = CreateGraphics();
+			g = e.Graphics;
 			g.DrawRectangle(myPen, r);
+			myPen.Dispose();
 		}
 	}
 }

@@ -208,9 +208,11 @@ namespace DemoDDB_Csharp
 						this.ParentDDButton.RaiseEventNotify();
 						this.ParentDDButton.HideDroppedForm();
 					}
+					e.Handled = true;
 					break;
 				case (int)Keys.Escape:
 					if (this.ParentDDButton != null) this.ParentDDButton.HideDroppedForm();
+					e.Handled = true;
 					break;
 				default:
 					break;
@@ -258,6 +260,8 @@ namespace DemoDDB_Csharp
 		{
 			if (PrevRowSel != InitRowSel)
 				this.dataGrid1.UnSelect(PrevRowSel);
+			else
+				this.dataGrid1.UnSelect(0);
 			
 			this.dataGrid1.Select(this.dataGrid1.CurrentRowIndex);
 			PrevRowSel = this.dataGrid1.CurrentRowIndex;

@@ -387,8 +387,8 @@ namespace DemoDDB_Csharp
 		}
 		private void ListView1_MouseDown(object sender, System.Windows.Forms.MouseEventArgs e)
 		{
-			// Clicking empty space leaves no selected item, so an empty list returns early.
-			if (ListView1.Items.Count == 0) return;
+			// Clicking empty space leaves no selected item (so does an empty list): nothing to pick.
+			if (ListView1.SelectedItems.Count == 0) return;
 			if (((e.Button & System.Windows.Forms.MouseButtons.Left) != 0) && (ParentDDButton != null))
 			{
 				// The button reads ValueToSet and Type in its notify handler, so both must be set

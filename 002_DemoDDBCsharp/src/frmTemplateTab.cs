@@ -209,7 +209,8 @@ namespace DemoDDB_Csharp
 
 		private void SetValue(ListBox sender)
 		{
-			if (ParentDDButton != null)
+			// With no item selected yet (Enter, or a click on blank space) there is nothing to set.
+			if (ParentDDButton != null && sender.SelectedItem != null)
 			{
 				TextToSet = sender.SelectedItem.ToString();
 				// Tags "0", "1", "2" match each tab's ImageIndex, so ObjType doubles as the icon index.

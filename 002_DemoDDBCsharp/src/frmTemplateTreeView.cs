@@ -125,6 +125,7 @@ namespace DemoDDB_Csharp
 			this.tvw.BeforeExpand += new TreeViewCancelEventHandler(this.tvw_BeforeExpand);
 			this.tvw.MouseMove += new MouseEventHandler(this.tvw_MouseMove);
 			this.tvw.KeyDown += new KeyEventHandler(this.tvw_KeyDown);
+			this.tvw.KeyUp += new KeyEventHandler(this.tvw_KeyUp);
 		}
 		// ---
 		protected override void OnResize(EventArgs e)
@@ -169,6 +170,8 @@ namespace DemoDDB_Csharp
 		/// does not close the list.
 		/// </summary>
 		private void tvw_BeforeExpand(object sender, TreeViewCancelEventArgs e) {this.SupressDataExch = true;}
+		//--an expand or collapse by the keyboard has no MouseUp to swallow
+		private void tvw_KeyUp(object sender, KeyEventArgs e) {this.SupressDataExch = false;}
 
 		//--select the node under mouse
 		private void tvw_MouseMove(object sender, MouseEventArgs e)

@@ -123,9 +123,9 @@ namespace DemoDDB_Csharp.DropDown_Smart_List
 			ddbSmartList.EnableDrawText = true;
 			picSmartList.Height = 16;
 			picSmartList.Width = 16;
-			// At the designer height of 21 this places the icon at 13; the theme handler later
+			// At the designer height of 21 this centres the icon at 2; the theme handler later
 			// sets it to 1 or 3.
-			picSmartList.Top = (int)(ddbSmartList.Height-8);
+			picSmartList.Top = (int)(ddbSmartList.Height/2-8);
 			// The text starts 2 pixels right of the icon, e.g. 2 + 16 + 2 = 20.
 			ddbSmartList.DockPadding.Left = picSmartList.Left + picSmartList.Width + 2;
 			ddbSmartList.DockPadding.Top = 1;
