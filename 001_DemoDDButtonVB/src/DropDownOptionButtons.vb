@@ -34,7 +34,7 @@ Public Class DropDownOptionButtons
     ''' <summary>
     ''' The button's width follows the control, and the control's height follows the button.
     ''' </summary>
-    Private Sub DropDownRODataGrid_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub DropDownOptionButtons_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         ddbOption.Width = Me.Width
         Me.Height = ddbOption.Height
     End Sub

@@ -93,7 +93,7 @@ Public Class frmAdvert
     ''' <summary>
     ''' DrawTxt needs LH and both fonts, so this must run before the first paint.
     ''' </summary>
-    Private Sub frmMenu_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmAdvert_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim sz As New SizeF
         Dim g As Graphics
 

@@ -43,7 +43,7 @@ Public Class frmTemplateCheckList
         End If
     End Sub
 
-    Private Sub frmTemplateFilter_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmTemplateCheckList_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         With Me.Grip1
             ' Lets the grip resize this form.
             .SetObjectToResize(Me)

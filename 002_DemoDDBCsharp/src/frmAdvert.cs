@@ -24,7 +24,7 @@ namespace DemoDDB_Csharp
 		private int LW;
 		/// <summary>
 		/// LH is the measured height of one line of Url; DrawTxt and the spacing math depend on it,
-		/// and it stays 0 until frmMenu_Load runs.
+		/// and it stays 0 until frmAdvert_Load runs.
 		/// </summary>
 		private int LH;
 
@@ -92,7 +92,7 @@ namespace DemoDDB_Csharp
             this.Name = "frmAdvert";
             this.ShowInTaskbar = false;
             this.Text = "frmAdvert";
-            this.Load += new System.EventHandler(this.frmMenu_Load);
+            this.Load += new System.EventHandler(this.frmAdvert_Load);
             this.ResumeLayout(false);
 
 		}
@@ -195,7 +195,7 @@ namespace DemoDDB_Csharp
 			DrawTxt(e.Graphics);
 		}
 
-		private void frmMenu_Load(object sender, System.EventArgs e)
+		private void frmAdvert_Load(object sender, System.EventArgs e)
 		{
 			//Prepearing data to use in DrawTxt and others procedures
 			Graphics g;

@@ -124,14 +124,14 @@ namespace DemoDDB_Csharp
 			this.Name = "frmTemplateCheckList";
 			this.ShowInTaskbar = false;
 			this.SizeGripStyle = System.Windows.Forms.SizeGripStyle.Hide;
-			this.Load += new System.EventHandler(this.frmTemplateFilter_Load);
+			this.Load += new System.EventHandler(this.frmTemplateCheckList_Load);
 			this.ResumeLayout(false);
 
 		}
 		//==============================================================================
 
 		//================================= * METHODS * ================================
-		private void frmTemplateFilter_Load(object sender, System.EventArgs e)
+		private void frmTemplateCheckList_Load(object sender, System.EventArgs e)
 		{
 			//Setting the size grip
 			//NOTE: In this case, the object to use 'SetObjectToResize'
