@@ -1,7 +1,5 @@
 using System;
 using System.ComponentModel;
-using System;
-using System.ComponentModel;
 using System.Windows.Forms;
 
 namespace DemoDDB_Csharp

@@ -62,7 +62,7 @@ namespace DemoDDB_Csharp
 		{
 			this.components = new System.ComponentModel.Container();
 			ResourceManager resources = new ResourceManager(typeof(frmTemplateSmartList));
-			this.ImageList1 = new System.Windows.Forms.ImageList((System.ComponentModel.IContainer)this.components);
+			this.ImageList1 = new System.Windows.Forms.ImageList(this.components);
 			this.Label5 = new System.Windows.Forms.Label();
 			this.ListView1 = new System.Windows.Forms.ListView();
 			this.c = new System.Windows.Forms.ColumnHeader();
@@ -85,11 +85,11 @@ namespace DemoDDB_Csharp
 			this.Label5.Size = new System.Drawing.Size(252, 2);
 			this.Label5.TabIndex = 24;
 			this.ListView1.Alignment = System.Windows.Forms.ListViewAlignment.Left;
-			this.ListView1.BackColor = SystemColors.@Window;
+			this.ListView1.BackColor = SystemColors.Window;
 			this.ListView1.BorderStyle = System.Windows.Forms.BorderStyle.None;
 			this.ListView1.Columns.AddRange(new System.Windows.Forms.ColumnHeader[]{this.c});
 			this.ListView1.Font = new System.Drawing.Font("Microsoft Sans Serif", 8.25F, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, (byte)(0));
-			this.ListView1.ForeColor = SystemColors.@WindowText;
+			this.ListView1.ForeColor = SystemColors.WindowText;
 			this.ListView1.HeaderStyle = System.Windows.Forms.ColumnHeaderStyle.None;
 			this.ListView1.HideSelection = false;
 			this.ListView1.LabelWrap = false;
@@ -111,58 +111,58 @@ namespace DemoDDB_Csharp
 			this.Splitter1.Size = new System.Drawing.Size(252, 2);
 			this.Splitter1.TabIndex = 22;
 			this.Splitter1.TabStop = false;
-			this.Label3.BackColor = SystemColors.@ControlDark;
+			this.Label3.BackColor = SystemColors.ControlDark;
 			this.Label3.Font = new System.Drawing.Font("Microsoft Sans Serif", 7.8F, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, (byte)(0));
-			this.Label3.ForeColor = SystemColors.@Window;
+			this.Label3.ForeColor = SystemColors.Window;
 			this.Label3.Location = new System.Drawing.Point(176, 4);
 			this.Label3.Name = "Label3";
 			this.Label3.Size = new System.Drawing.Size(23, 20);
 			this.Label3.TabIndex = 20;
 			this.Label3.Text = "100";
 			this.Label3.TextAlign = System.Drawing.ContentAlignment.MiddleLeft;
-			this.Label2.BackColor = SystemColors.@ControlDark;
+			this.Label2.BackColor = SystemColors.ControlDark;
 			this.Label2.Font = new System.Drawing.Font("Microsoft Sans Serif", 7.8F, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, (byte)(0));
-			this.Label2.ForeColor = SystemColors.@Window;
+			this.Label2.ForeColor = SystemColors.Window;
 			this.Label2.Location = new System.Drawing.Point(110, 4);
 			this.Label2.Name = "Label2";
 			this.Label2.Size = new System.Drawing.Size(23, 20);
 			this.Label2.TabIndex = 19;
 			this.Label2.Text = "100";
 			this.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft;
-			this.Label1.BackColor = SystemColors.@ControlDark;
+			this.Label1.BackColor = SystemColors.ControlDark;
 			this.Label1.Font = new System.Drawing.Font("Microsoft Sans Serif", 7.8F, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, (byte)(0));
-			this.Label1.ForeColor = SystemColors.@Window;
+			this.Label1.ForeColor = SystemColors.Window;
 			this.Label1.Location = new System.Drawing.Point(42, 4);
 			this.Label1.Name = "Label1";
 			this.Label1.Size = new System.Drawing.Size(26, 20);
 			this.Label1.TabIndex = 18;
 			this.Label1.Text = "100";
 			this.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft;
-			this.chkImplemented.BackColor = SystemColors.@ControlDark;
+			this.chkImplemented.BackColor = SystemColors.ControlDark;
 			this.chkImplemented.FlatStyle = System.Windows.Forms.FlatStyle.Flat;
 			this.chkImplemented.Font = new System.Drawing.Font("Verdana", 8.25F, System.Drawing.FontStyle.Bold | System.Drawing.FontStyle.Italic, System.Drawing.GraphicsUnit.Point, (byte)(0));
-			this.chkImplemented.ForeColor = SystemColors.@Window;
+			this.chkImplemented.ForeColor = SystemColors.Window;
 			this.chkImplemented.Location = new System.Drawing.Point(210, 4);
 			this.chkImplemented.Name = "chkImplemented";
 			this.chkImplemented.Size = new System.Drawing.Size(32, 20);
 			this.chkImplemented.TabIndex = 17;
 			this.chkImplemented.Text = "V";
-			this.chkProperties.BackColor = SystemColors.@ControlDark;
+			this.chkProperties.BackColor = SystemColors.ControlDark;
 			this.chkProperties.Checked = true;
 			this.chkProperties.CheckState = System.Windows.Forms.CheckState.Checked;
 			this.chkProperties.FlatStyle = System.Windows.Forms.FlatStyle.Flat;
-			this.chkProperties.ForeColor = SystemColors.@Window;
+			this.chkProperties.ForeColor = SystemColors.Window;
 			this.chkProperties.Image = (System.Drawing.Image)resources.GetObject("chkProperties.Image");
 			this.chkProperties.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft;
 			this.chkProperties.Location = new System.Drawing.Point(72, 4);
 			this.chkProperties.Name = "chkProperties";
 			this.chkProperties.Size = new System.Drawing.Size(38, 20);
 			this.chkProperties.TabIndex = 15;
-			this.chkEvents.BackColor = SystemColors.@ControlDark;
+			this.chkEvents.BackColor = SystemColors.ControlDark;
 			this.chkEvents.Checked = true;
 			this.chkEvents.CheckState = System.Windows.Forms.CheckState.Checked;
 			this.chkEvents.FlatStyle = System.Windows.Forms.FlatStyle.Flat;
-			this.chkEvents.ForeColor = SystemColors.@Window;
+			this.chkEvents.ForeColor = SystemColors.Window;
 			this.chkEvents.Image = (System.Drawing.Image)resources.GetObject("chkEvents.Image");
 			this.chkEvents.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft;
 			this.chkEvents.Location = new System.Drawing.Point(8, 4);
@@ -170,11 +170,11 @@ namespace DemoDDB_Csharp
 			this.chkEvents.Size = new System.Drawing.Size(34, 20);
 			this.chkEvents.TabIndex = 14;
 			this.chkEvents.TextAlign = System.Drawing.ContentAlignment.MiddleRight;
-			this.chkMethods.BackColor = SystemColors.@ControlDark;
+			this.chkMethods.BackColor = SystemColors.ControlDark;
 			this.chkMethods.Checked = true;
 			this.chkMethods.CheckState = System.Windows.Forms.CheckState.Checked;
 			this.chkMethods.FlatStyle = System.Windows.Forms.FlatStyle.Flat;
-			this.chkMethods.ForeColor = SystemColors.@Window;
+			this.chkMethods.ForeColor = SystemColors.Window;
 			this.chkMethods.Image = (System.Drawing.Image)resources.GetObject("chkMethods.Image");
 			this.chkMethods.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft;
 			this.chkMethods.Location = new System.Drawing.Point(140, 4);
@@ -182,16 +182,16 @@ namespace DemoDDB_Csharp
 			this.chkMethods.Size = new System.Drawing.Size(36, 20);
 			this.chkMethods.TabIndex = 16;
 			this.chkMethods.TextAlign = System.Drawing.ContentAlignment.MiddleCenter;
-			this.Label4.BackColor = SystemColors.@ControlDark;
+			this.Label4.BackColor = SystemColors.ControlDark;
 			this.Label4.Dock = System.Windows.Forms.DockStyle.Bottom;
-			this.Label4.ForeColor = SystemColors.@Window;
+			this.Label4.ForeColor = SystemColors.Window;
 			this.Label4.Location = new System.Drawing.Point(0, 244);
 			this.Label4.Name = "Label4";
 			this.Label4.Size = new System.Drawing.Size(252, 50);
 			this.Label4.TabIndex = 21;
 			this.Label4.Text = "Use the splitter to resize the description area.";
 			this.AutoScaleBaseSize = new System.Drawing.Size(5, 13);
-			this.BackColor = SystemColors.@ControlDark;
+			this.BackColor = SystemColors.ControlDark;
 			this.ClientSize = new System.Drawing.Size(252, 294);
 			this.Controls.Add(this.Label5);
 			this.Controls.Add(this.ListView1);
@@ -257,13 +257,13 @@ namespace DemoDDB_Csharp
 
 			evntdc = System.ComponentModel.TypeDescriptor.GetEvents(ListView1);
 			foreach (System.ComponentModel.EventDescriptor evntd in evntdc)
-				AddElementToCollection(evntd.DisplayName.ToString(), ref colEvents, 0, ref r);			
+				AddElementToCollection(evntd.DisplayName, ref colEvents, 0, ref r);			
 			this.Label1.Text = colEvents.Count.ToString();
 
 
 			System.ComponentModel.PropertyDescriptorCollection propdc = System.ComponentModel.TypeDescriptor.GetProperties(ListView1);
 			foreach (System.ComponentModel.PropertyDescriptor propd in propdc)
-				AddElementToCollection(propd.DisplayName.ToString(), ref colProperties, 1, ref r);
+				AddElementToCollection(propd.DisplayName, ref colProperties, 1, ref r);
 			this.Label2.Text = colProperties.Count.ToString();
 
 			Type tipo = typeof(ListView);
@@ -272,7 +272,7 @@ namespace DemoDDB_Csharp
 
 			System.Reflection.MethodInfo[] arrInfo = tipo.GetMethods(f);
 			foreach (System.Reflection.MethodInfo info in arrInfo)
-				AddElementToCollection(info.Name.ToString(), ref colMethods, 2, ref r);
+				AddElementToCollection(info.Name, ref colMethods, 2, ref r);
 			this.Label3.Text = colMethods.Count.ToString();
 		}
 		/// <summary>

@@ -125,7 +125,7 @@ namespace DemoDDB_Csharp.DropDown_Smart_List
 			picSmartList.Width = 16;
 			// At the designer height of 21 this centres the icon at 2; the theme handler later
 			// sets it to 1 or 3.
-			picSmartList.Top = (int)(ddbSmartList.Height/2-8);
+			picSmartList.Top = ddbSmartList.Height/2-8;
 			// The text starts 2 pixels right of the icon, e.g. 2 + 16 + 2 = 20.
 			ddbSmartList.DockPadding.Left = picSmartList.Left + picSmartList.Width + 2;
 			ddbSmartList.DockPadding.Top = 1;

@@ -57,7 +57,7 @@ namespace DemoDDB_Csharp.DropDown_Tab
 			this.ddbTab.ArrowStyle = AlterS.DDBEnum.ddbArrowStyle.ddbArrowFlat;
 			this.ddbTab.AutoHideOnLastTab = true;
 			this.ddbTab.AutoSize = false;
-			this.ddbTab.BackColor = SystemColors.@ControlDark;
+			this.ddbTab.BackColor = SystemColors.ControlDark;
 			this.ddbTab.BindPosition = AlterS.DDBEnum.ddbPointToBind.ddbPositionBottomLeft;
 			this.ddbTab.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D;
 			this.ddbTab.ButtonStyle = AlterS.DDBEnum.ddbButtonStyle.ddbRightOnly;
@@ -92,7 +92,7 @@ namespace DemoDDB_Csharp.DropDown_Tab
 			//
 			// picTab
 			//
-			this.picTab.BackColor = SystemColors.@ControlDark;
+			this.picTab.BackColor = SystemColors.ControlDark;
 			this.picTab.Location = new System.Drawing.Point(3, 4);
 			this.picTab.Name = "picTab";
 			this.picTab.Size = new System.Drawing.Size(16, 16);
