@@ -103,7 +103,6 @@ Public Class frmTemplateDataGrid
             ' Check whether it's on row
             Dim hti As Windows.Forms.DataGrid.HitTestInfo
             hti = myGrid.HitTest(e.X, e.Y)
-            Dim myCell As DataGridCell
 
             If hti.Type = DataGrid.HitTestType.Cell Then
                 ' It was in a cell!
@@ -164,7 +163,6 @@ Public Class frmTemplateDataGrid
         ' Check whether it's on row
         Dim hti As Windows.Forms.DataGrid.HitTestInfo
         hti = myGrid.HitTest(e.X, e.Y)
-        Dim myCell As DataGridCell
 
         'HACK: Check whether it's still on same row 
         'IMPORTANT: previously PrevRow keeps trace of previously selected row. The problem is that they are multiple calls

@@ -102,8 +102,6 @@ Public Class frmTemplateSmartList
 	
 	Private Sub AddElementToCollection(ByVal Name As String, ByRef c As Collection, ByVal Type As Integer)
 		Dim Element As ElementInfo
-		Dim empty As ElementInfo
-		Element = empty
 		Element.Name = Name
 		Element.Type = CStr(Type)
 		' Properties (type 1) are never marked, so with chkImplemented checked no properties are

@@ -52,7 +52,6 @@ Partial Public Class frmTemplateToolbar
             ListView1.Items.Add(arrPref(index) & "user" & i)
         Next
 
-        Dim it As ListViewItem
 
 
     End Sub

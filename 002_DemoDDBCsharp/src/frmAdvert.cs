@@ -118,7 +118,6 @@ namespace DemoDDB_Csharp
 		{
 			int X;
 			int Y;
-			int Y1;
 			int ItmHight;
 			Font f;
 
@@ -136,13 +135,12 @@ namespace DemoDDB_Csharp
 				if (i == ItmUnderl)  f = fntU;
 				else f = fntR; 
 				if (i == 2) X = 4*ff; else X = 2*ff ;
-				Y1 = Y;
 		
 				//Printing the String in 1-3 line
-				PutText(ref g, Url, X, Y1, Color.Yellow, ref f);				
+				PutText(ref g, Url, X, Y, Color.Yellow, ref f);				
 				// Drawn one pixel right and down over the yellow pass, so the yellow shows only as
 				// an edge around the red text.
-				PutText(ref g, Url, X + 1, Y1 + 1 , Color.Red, ref f);
+				PutText(ref g, Url, X + 1, Y + 1 , Color.Red, ref f);
 			
 				Y = Y + ItmHight + LH;
 			}

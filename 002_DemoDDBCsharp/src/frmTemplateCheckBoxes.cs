@@ -184,13 +184,11 @@ namespace DemoDDB_Csharp
 
 		private void frmTemplateCheckBoxes_Paint(Object sender, PaintEventArgs e)
 		{
-			Graphics g;
 			Pen myPen = new Pen(Color.Black, 1);
 			// DrawRectangle covers width+1 by height+1 pixels, so the 148x199 borderless form gets
 			// a 147x198 rectangle that ends on its last pixel column and row.
 			Rectangle r = new Rectangle(0, 0, Width - 1, Height - 1);
-			g = e.Graphics;
-			g.DrawRectangle(myPen, r);
+			e.Graphics.DrawRectangle(myPen, r);
 			myPen.Dispose();
 		}
 	}

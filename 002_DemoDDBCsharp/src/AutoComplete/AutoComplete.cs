@@ -256,7 +256,6 @@ namespace DemoDDB_Csharp.AutoComplete
 			
 			// Needs a selected item. Dropping the list selects index 0.
 			string strItem = loFrm.ListBox1.SelectedItem.ToString();
-			string strTxt = this.txtAutoComplete.Text;
 
 			switch (loFrm.DataExchMode)
 			{
