@@ -40,7 +40,7 @@ Partial Public Class frmTemplateToolbar
         Next
 
         ToolBar1.Buttons(0).Pushed = True
-        ListView1.View = 3
+        ListView1.View = View.List
     End Sub
     Private Sub FillList(ByVal index As Integer)
 
